@@ -15,6 +15,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class mrd_mrd_emrrequestapproval_aspx
         Inherits Global.MRD_MRD_EmrRequestApproval
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These shared fields are set once by the first instance and then reused by every request
