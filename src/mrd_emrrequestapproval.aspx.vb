@@ -52,8 +52,8 @@ Public Class MRD_MRD_EmrRequestApproval
             End If
 
         Catch ex As Exception
-            ' Errors are only logged here, and no message is shown on the page.
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to load EMR request.');")
         End Try
     End Sub
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -64,7 +64,7 @@ Public Class MRD_MRD_EmrRequestApproval
             txtReqTo.Value = Date.Now.ToString("dd/MM/yyyy")
         End If
         ' Runs on every request, because the selected option can change between postbacks.
-        If optReq.Checked = True Then
+        If optAprv.Checked = False Then
             btnSave1.Value = "Approve"
         Else
             btnSave1.Value = "Cancel Approval"
@@ -88,7 +88,7 @@ Public Class MRD_MRD_EmrRequestApproval
         Dim objdal As New MRD_EmrRequestApprovalBLL
         Dim FlgCancl As String = "Y"
         Try
-            If optReq.Checked = True Then
+            If optAprv.Checked = False Then
                 FlgCancl = "Y"
                 For i As Integer = 0 To Rptrpatientlist.Items.Count - 1
                     Dim ChkMark As HtmlInputCheckBox = CType(Rptrpatientlist.Items(i).FindControl("ChkMark"), HtmlInputCheckBox)
@@ -129,7 +129,7 @@ Public Class MRD_MRD_EmrRequestApproval
                 RunScript("scrolltbl();")
             End If
             ' Sets the caption again after the save.
-            If optReq.Checked = True Then
+            If optAprv.Checked = False Then
                 btnSave1.Value = "Approve"
             Else
                 btnSave1.Value = "Cancel Approval"

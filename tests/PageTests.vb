@@ -78,6 +78,11 @@ Public Class PageTests
         Assert.Equal("2", Site.Scalar("SELECT count(*) FROM emr_request WHERE ern_slno IN (2, 3) AND erc_approved = 'Y' AND erc_approveuser = 'MRD05'"))
         _site.Show(Today(-2), Today(), "optAprv")
         Assert.Equal("3,2", _site.Rows("RptrAprovecancel"))
+        ' With neither option checked the pending list is shown, and it is what Approve saves.
+        _site.Show(Today(-2), Today(), "")
+        Assert.Equal("Approve", Site.Attribute(Regex.Match(_site.Html, "<input [^>]*id=""btnSave1""[^>]*>").Value, "value"))
+        _site.Save("Rptrpatientlist", "1")
+        Assert.Equal("ShowSuccess();", _site.Messages())
     End Sub
 
     <Fact>
@@ -110,7 +115,7 @@ Public Class PageTests
             _site.Save("Rptrpatientlist", "3")
             Assert.Equal("ShowError('Error','Failed to save EMR request.')", _site.Messages())
             _site.Show(Today(-2), Today(), "optReq")
-            Assert.Equal("", _site.Messages())
+            Assert.Equal("ShowError('Error','Failed to load EMR request.')", _site.Messages())
         Finally
             Site.Execute("ALTER TABLE emr_request_off RENAME TO emr_request")
         End Try
