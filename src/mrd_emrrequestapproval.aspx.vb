@@ -58,8 +58,7 @@ Public Class MRD_MRD_EmrRequestApproval
     End Sub
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
-            Dim objDain As New GenFunction
-            objDain.CheckSession()
+            _genFun.CheckSession()
             txtReqFrom.Value = Date.Now.ToString("dd/MM/yyyy")
             txtReqTo.Value = Date.Now.ToString("dd/MM/yyyy")
         End If
