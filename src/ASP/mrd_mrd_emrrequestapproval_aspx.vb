@@ -438,7 +438,7 @@ Namespace ASP
             ' the server culture. For example, 5 March 2024 shows as 05/03/2024. CDate throws
             ' InvalidCastException when ERD_ReqDATE is DBNull, so every bound row needs a request
             ' date.
-            literal.SetDataBoundString(1, Convert.ToString(CDate(item.DataItem("ERD_ReqDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(1, CDate(item.DataItem("ERD_ReqDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture))
             ' Convert.ToString turns DBNull into an empty string, so a null duration, doctor or
             ' reason renders as an empty cell rather than failing. item.DataItem("...") is looked
             ' up by column name at bind time, so a renamed column fails only when a row binds.
@@ -690,12 +690,12 @@ Namespace ASP
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             item = CType(literal.BindingContainer, RepeaterItem)
             literal.SetDataBoundString(0, Convert.ToString(item.ItemIndex + 1, CultureInfo.CurrentCulture))
-            literal.SetDataBoundString(1, Convert.ToString(CDate(item.DataItem("ERD_ReqDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(1, CDate(item.DataItem("ERD_ReqDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture))
             literal.SetDataBoundString(2, HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("Duration"), CultureInfo.CurrentCulture)))
             ' This also applies CDate, here to ERC_APPROVEDATE. Every row bound to this repeater
             ' must carry an approval date, or binding throws. A missing date does not show as
             ' blank.
-            literal.SetDataBoundString(3, Convert.ToString(CDate(item.DataItem("ERC_APPROVEDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(3, CDate(item.DataItem("ERC_APPROVEDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture))
             literal.SetDataBoundString(4, HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("doc_name"), CultureInfo.CurrentCulture)))
             literal.SetDataBoundString(5, HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("ERC_REQREASON"), CultureInfo.CurrentCulture)))
         End Sub
